@@ -76,6 +76,7 @@ Public Class message
 
     Public Shared Overloads Sub Show(ByVal Message As String, ByVal btn As MessageBoxButtons, ByVal title As String)
         msg = New message()
+        msg.lblAlertHeader.Text = title
         If Not Message = "" Then
             msg.lblAlertText.Text = Message
         End If
