@@ -35,6 +35,7 @@ Public Class message
         msg.ok_button.Visible = True
         msg.checkBox1.Visible = IsQuitPressed
         msg.ShowDialog()
+        msg.Dispose()
     End Sub
 
     Public Shared Overloads Sub Show(ByVal Message As String, ByVal btn As MessageBoxButtons)
@@ -71,7 +72,11 @@ Public Class message
             msg.yesno_yes_btn.Visible = True
             msg.yesno_no_btn.Visible = True
             msg.ShowDialog()
+        Else
+            ' Other button sets show the OK button that the form loads with.
+            msg.ShowDialog()
         End If
+        msg.Dispose()
     End Sub
 
     Public Shared Overloads Sub Show(ByVal Message As String, ByVal btn As MessageBoxButtons, ByVal title As String)
@@ -107,7 +112,10 @@ Public Class message
             msg.yesno_yes_btn.Visible = True
             msg.yesno_no_btn.Visible = True
             msg.ShowDialog()
+        Else
+            msg.ShowDialog()
         End If
+        msg.Dispose()
     End Sub
 
     Private Sub yes_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yes_button.Click
