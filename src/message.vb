@@ -121,7 +121,7 @@ Public Class message
     Private Sub yes_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yes_button.Click
         dialogResult = DialogResult.Yes
         If IsQuitPressed Then
-            SetDailogSetting()
+            SetDialogSetting()
         End If
         Me.Close()
     End Sub
@@ -129,7 +129,7 @@ Public Class message
     Private Sub yesno_yes_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yesno_yes_btn.Click
         dialogResult = DialogResult.Yes
         If IsQuitPressed Then
-            SetDailogSetting()
+            SetDialogSetting()
         End If
         Me.Close()
     End Sub
@@ -147,7 +147,7 @@ Public Class message
     Private Sub ok_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ok_button.Click
         dialogResult = DialogResult.OK
         If IsQuitPressed Then
-            SetDailogSetting()
+            SetDialogSetting()
         End If
         Me.Close()
     End Sub
@@ -166,7 +166,7 @@ Public Class message
     ''' Throws if the registry key cannot be opened. The exception then escapes the click handler,
     ''' so Me.Close is not reached.
     ''' </summary>
-    Private Sub SetDailogSetting()
+    Private Sub SetDialogSetting()
         Dim Key As Microsoft.Win32.RegistryKey = Nothing
         Try
             Key = GlobalRegistry.OpenRegistry()
