@@ -46,7 +46,7 @@ Public Class message
         msg.btnError.Visible = ErrorFlag
         msg.txtError.Text = ErrorMessage
         msg.checkBox1.Visible = IsQuitPressed
-        If (btn = MessageBoxButtons.OK) Then
+        If btn = MessageBoxButtons.OK Then
             msg.yes_button.Visible = False
             msg.no_button.Visible = False
             msg.cancel_button.Visible = False
@@ -54,7 +54,7 @@ Public Class message
             msg.yesno_no_btn.Visible = False
             msg.ok_button.Visible = True
             msg.ShowDialog()
-        ElseIf (btn = MessageBoxButtons.YesNoCancel) Then
+        ElseIf btn = MessageBoxButtons.YesNoCancel Then
             ' There are two Yes/No button pairs. This mode uses yes_button and no_button, while
             ' YesNo uses the yesno_ pair.
             msg.yesno_yes_btn.Visible = False
@@ -64,7 +64,7 @@ Public Class message
             msg.no_button.Visible = True
             msg.cancel_button.Visible = True
             msg.ShowDialog()
-        ElseIf (btn = MessageBoxButtons.YesNo) Then
+        ElseIf btn = MessageBoxButtons.YesNo Then
             msg.ok_button.Visible = False
             msg.yes_button.Visible = False
             msg.no_button.Visible = False
@@ -88,7 +88,7 @@ Public Class message
         msg.txtError.Text = ErrorMessage
         msg.btnError.Visible = ErrorFlag
         msg.checkBox1.Visible = IsQuitPressed
-        If (btn = MessageBoxButtons.OK) Then
+        If btn = MessageBoxButtons.OK Then
             msg.yes_button.Visible = False
             msg.no_button.Visible = False
             msg.cancel_button.Visible = False
@@ -96,7 +96,7 @@ Public Class message
             msg.yesno_no_btn.Visible = False
             msg.ok_button.Visible = True
             msg.ShowDialog()
-        ElseIf (btn = MessageBoxButtons.YesNoCancel) Then
+        ElseIf btn = MessageBoxButtons.YesNoCancel Then
             msg.yesno_yes_btn.Visible = False
             msg.yesno_no_btn.Visible = False
             msg.ok_button.Visible = False
@@ -104,7 +104,7 @@ Public Class message
             msg.no_button.Visible = True
             msg.cancel_button.Visible = True
             msg.ShowDialog()
-        ElseIf (btn = MessageBoxButtons.YesNo) Then
+        ElseIf btn = MessageBoxButtons.YesNo Then
             msg.ok_button.Visible = False
             msg.yes_button.Visible = False
             msg.no_button.Visible = False
@@ -212,8 +212,8 @@ Public Class message
         If e.Button = MouseButtons.Left Then
             ' The label moves with the form, so the offset is measured again on each move. For
             ' example, grabbed at X=10 and dragged to X=25, Left grows by 15.
-            Me.Left = (Me.Left + (e.X - PanelMouseDownLocation.X))
-            Me.Top = (Me.Top + (e.Y - PanelMouseDownLocation.Y))
+            Me.Left = Me.Left + (e.X - PanelMouseDownLocation.X)
+            Me.Top = Me.Top + (e.Y - PanelMouseDownLocation.Y)
         End If
     End Sub
 
