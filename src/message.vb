@@ -18,7 +18,7 @@ Public Class message
     ''' never save it.
     ''' </summary>
     Friend Shared IsQuitPressed As Boolean = False
-    Private PanelMouseDownLocation As Point
+    Private HeaderMouseDownLocation As Point
     Private Shared msg As message = Nothing
 
     Private Sub message_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -205,15 +205,15 @@ Public Class message
 
     Private Sub lblAlertHeader_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblAlertHeader.MouseDown
         ' This is the grab point relative to the header label.
-        PanelMouseDownLocation = e.Location
+        HeaderMouseDownLocation = e.Location
     End Sub
 
     Private Sub lblAlertHeader_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblAlertHeader.MouseMove
         If e.Button = MouseButtons.Left Then
             ' The label moves with the form, so the offset is measured again on each move. For
             ' example, grabbed at X=10 and dragged to X=25, Left grows by 15.
-            Me.Left = Me.Left + (e.X - PanelMouseDownLocation.X)
-            Me.Top = Me.Top + (e.Y - PanelMouseDownLocation.Y)
+            Me.Left = Me.Left + (e.X - HeaderMouseDownLocation.X)
+            Me.Top = Me.Top + (e.Y - HeaderMouseDownLocation.Y)
         End If
     End Sub
 
